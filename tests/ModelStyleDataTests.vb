@@ -9,8 +9,7 @@ Public Class HeaderTests
 
     <Fact>
     Public Sub Tyros5HeaderIsTagNameAndVersion()
-        Dim expected = Encoding.ASCII.GetBytes("MDB-100-100-3000TYROS5").
-            Concat(Field("", 1)).Concat(Field("v1.04", 11)).ToArray()
+        Dim expected = Field("MDB-100-100-3000TYROS5", 23).Concat(Field("v1.04", 11)).ToArray()
         Assert.Equal(expected, New ModelStyleData().getMFFHeader("Tyros 5"))
     End Sub
 
